@@ -91,6 +91,8 @@ Public Class specialpicbox
         End Set
     End Property
     Public Sub New(ByVal MyNumber As String)
+        Me.New()
+        Number = MyNumber
     End Sub
 
 

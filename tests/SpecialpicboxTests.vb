@@ -27,6 +27,14 @@ Public Class SpecialpicboxTests
         Assert.Equal("Block", Part(box, "checkbox").Text)
     End Sub
 
+    <Fact>
+    Public Sub NewWithNumberHasPartsAndSplitsNumber()
+        Dim box = Shown(New BelraLio.specialpicbox("5|A"))
+        Assert.NotNull(CType(Part(box, "PictureBox1"), PictureBox).Image)
+        Assert.Equal("Block", Part(box, "checkbox").Text)
+        Assert.Equal("5" & vbNewLine & "A" & vbNewLine, box.Number)
+    End Sub
+
     <Theory>
     <InlineData("checkbox")>
     Public Sub ClickTogglesBlockPaintsAndTellsHost(ByVal clicked As String)
