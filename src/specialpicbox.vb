@@ -113,9 +113,9 @@ Public Class specialpicbox
     End Sub
 
     Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
-        ' Setting Checked from code does not raise the checkbox Click event, so toggling through
-        ' the picture never raises CheckStateChange.
+        ' Setting Checked from code does not raise the checkbox Click event, so the host is told here.
         checkbox.Checked = Not checkbox.Checked
+        RaiseEvent CheckStateChange(checkbox.Checked, KeyCon)
         ' Repaints so the background follows the new check state.
         Me.Refresh()
     End Sub

@@ -37,6 +37,7 @@ Public Class SpecialpicboxTests
 
     <Theory>
     <InlineData("checkbox")>
+    <InlineData("PictureBox1")>
     Public Sub ClickTogglesBlockPaintsAndTellsHost(ByVal clicked As String)
         Dim box = Shown(New BelraLio.specialpicbox() With {.KeyCon = 4})
         Dim picture = Part(box, "PictureBox1")
