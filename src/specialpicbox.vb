@@ -15,10 +15,9 @@ Public Class specialpicbox
             Return _Mynumber
         End Get
         Set(ByVal Value As String)
-            ' Only splits when the first "|" comes after the first character, so a value starting
-            ' with "|" is stored unchanged. Each part gets a trailing line break: "12|AB" becomes
-            ' "12", newline, "AB", newline.
-            If Value.IndexOf("|"c) > 0 Then
+            ' Every "|", the first character included, splits the value. Each part gets a trailing
+            ' line break: "12|AB" becomes "12", newline, "AB", newline.
+            If Value.IndexOf("|"c) >= 0 Then
                 tempString = ""
                 MyLines = Value.Split("|"c)
                 For i = 0 To UBound(MyLines)

@@ -50,6 +50,7 @@ Public Class SpecialpicboxTests
 
     <Theory>
     <InlineData("12|AB", "12" & vbNewLine & "AB" & vbNewLine)>
+    <InlineData("|AB", vbNewLine & "AB" & vbNewLine)>
     <InlineData("7", "7")>
     Public Sub NumberSplitsAtBarIntoLines(ByVal given As String, ByVal stored As String)
         Dim box = Shown(New BelraLio.specialpicbox() With {.Number = given})
