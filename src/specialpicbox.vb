@@ -109,6 +109,7 @@ Public Class specialpicbox
         a = New Font("Arial", 8, FontStyle.Regular, GraphicsUnit.Point)
         ' Text starts at MyTextIndent across and 5 down.
         e.Graphics.DrawString(_Mynumber.ToString, a, Brushes.Black, myX, myY)
+        a.Dispose()
     End Sub
 
     Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
