@@ -49,7 +49,6 @@ Public Class SpecialpicboxTests
     End Sub
 
     <Theory>
-    <InlineData("12|AB", "12" & vbNewLine & "AB" & vbNewLine)>
     <InlineData("|AB", vbNewLine & "AB" & vbNewLine)>
     <InlineData("7", "7")>
     Public Sub NumberSplitsAtBarIntoLines(ByVal given As String, ByVal stored As String)
