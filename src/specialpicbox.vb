@@ -21,7 +21,7 @@ Public Class specialpicbox
                 tempString = ""
                 MyLines = Value.Split("|"c)
                 For i = 0 To UBound(MyLines)
-                    tempString = tempString & MyLines(i).ToString & vbNewLine
+                    tempString = tempString & MyLines(i) & vbNewLine
                 Next
                 _Mynumber = tempString
             Else
@@ -108,7 +108,7 @@ Public Class specialpicbox
         If checkbox.CheckState = CheckState.Unchecked Then PictureBox1.BackColor = Color.Wheat Else PictureBox1.BackColor = Color.Red
         a = New Font("Arial", 8, FontStyle.Regular, GraphicsUnit.Point)
         ' Text starts at MyTextIndent across and 5 down.
-        e.Graphics.DrawString(_Mynumber.ToString, a, Brushes.Black, myX, myY)
+        e.Graphics.DrawString(_Mynumber, a, Brushes.Black, myX, myY)
         a.Dispose()
     End Sub
 
