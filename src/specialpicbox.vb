@@ -101,15 +101,15 @@ Public Class specialpicbox
         Catch ex As Exception
             MsgBox("Fout: " & ex.ToString)
         End Try
-        Dim a As System.Drawing.Font
+        Dim textFont As System.Drawing.Font
         Dim myY As Integer = 5
         Dim myX As Integer = MyTextIndent
         ' Wheat when unchecked, red otherwise; this only changes on a repaint.
         If checkbox.CheckState = CheckState.Unchecked Then PictureBox1.BackColor = Color.Wheat Else PictureBox1.BackColor = Color.Red
-        a = New Font("Arial", 8, FontStyle.Regular, GraphicsUnit.Point)
+        textFont = New Font("Arial", 8, FontStyle.Regular, GraphicsUnit.Point)
         ' Text starts at MyTextIndent across and 5 down.
-        e.Graphics.DrawString(_Mynumber, a, Brushes.Black, myX, myY)
-        a.Dispose()
+        e.Graphics.DrawString(_Mynumber, textFont, Brushes.Black, myX, myY)
+        textFont.Dispose()
     End Sub
 
     Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
